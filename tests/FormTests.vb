@@ -15,6 +15,13 @@ Public Class FormTests
         Return form.Controls(name).Text
     End Function
 
+    ' created_at count, full_text count, 個数一致, 交互判定
+    Private ReadOnly Property Counts As String
+        Get
+            Return String.Join(" ", Label("LblCreatedAt"), Label("LblFullText"), Label("LblKosuIcchi"), Label("LblKogoHantei"))
+        End Get
+    End Property
+
     Private ReadOnly Property RunEnabled As Boolean
         Get
             Return form.Controls("BtnJikko").Enabled
@@ -41,7 +48,7 @@ Public Class FormTests
             "Tue Mar 05 08:00:01 +0000 2019", "newest")
         Assert.Equal(1, Load(js).Count)
         Assert.Equal(js, Label("LblSelectedFile"))
-        Assert.Equal({"4", "4", "OK", "OK"}, {Label("LblCreatedAt"), Label("LblFullText"), Label("LblKosuIcchi"), Label("LblKogoHantei")})
+        Assert.Equal("4 4 OK OK", Counts)
         Assert.True(RunEnabled)
 
         Assert.Equal("2019/03/05 08:00:01" & vbCrLf & "newest" & vbCrLf & vbCrLf &
@@ -83,7 +90,7 @@ Public Class FormTests
             Assert.True(RunEnabled)
             Assert.Equal({"エラー"}, Load(WriteJs(item.Value)).Skip(1))
             Assert.False(RunEnabled, item.Key)
-            labels.Add(String.Join(" ", Label("LblCreatedAt"), Label("LblFullText"), Label("LblKosuIcchi"), Label("LblKogoHantei")))
+            labels.Add(Counts)
         Next
         Assert.Equal({"0 0 OK OK", "2 1 NG OK", "2 2 OK NG", "1 1 OK OK"}, labels)
 
@@ -92,7 +99,7 @@ Public Class FormTests
                      "2018/01/01 09:05:00" & vbCrLf & "earlier" & vbCrLf & vbCrLf, Run())
         ' Cancelling the dialog keeps the loaded file.
         Assert.Equal(1, Click(form, "BtnOpen", Press("Cancel")).Count)
-        Assert.Equal("2 2 OK OK", String.Join(" ", Label("LblCreatedAt"), Label("LblFullText"), Label("LblKosuIcchi"), Label("LblKogoHantei")))
+        Assert.Equal("2 2 OK OK", Counts)
         Assert.True(RunEnabled)
     End Sub
 
