@@ -65,10 +65,10 @@ Public Class FrmTweetExtractor
             ''------------------------------------------------------------
             'OpenFileDialogクラスのインスタンスを作成
             '[ファイル名]に最初から表示されるファイル名を指定
-            If lblselectedfile.Text = "" Then
+            If LblSelectedFile.Text = "" Then
                 ofd.FileName = ""
             Else
-                ofd.FileName = Path.GetFileName(lblselectedfile.Text)
+                ofd.FileName = Path.GetFileName(LblSelectedFile.Text)
             End If
 
             '[ファイルの種類]に表示される選択肢を指定する
@@ -78,10 +78,10 @@ Public Class FrmTweetExtractor
             ofd.FilterIndex = 1
 
             '[ファイル名]に表示される初期表示するフォルダを指定する
-            If lblselectedfile.Text = "" Then
+            If LblSelectedFile.Text = "" Then
                 ofd.InitialDirectory = "C:\"
             Else
-                ofd.InitialDirectory = Path.GetDirectoryName(lblselectedfile.Text)
+                ofd.InitialDirectory = Path.GetDirectoryName(LblSelectedFile.Text)
             End If
 
             'タイトルを設定する
@@ -99,15 +99,15 @@ Public Class FrmTweetExtractor
                 ''----------------------
                 '' 初期化
                 ''----------------------
-                lblSelectedFile.Text = ""
+                LblSelectedFile.Text = ""
                 ' Clear the previous result first, so a rejected or failed load never shows the
                 ' last file's counts.
-                lblCreatedAt.Text = ""
-                lblFullText.Text = ""
-                lblKosuIcchi.Text = ""
-                lblKosuIcchi.ForeColor = Color.Blue
-                lblKogoHantei.Text = ""
-                lblKogoHantei.ForeColor = Color.Blue
+                LblCreatedAt.Text = ""
+                LblFullText.Text = ""
+                LblKosuIcchi.Text = ""
+                LblKosuIcchi.ForeColor = Color.Blue
+                LblKogoHantei.Text = ""
+                LblKogoHantei.ForeColor = Color.Blue
                 ' A new list means tweets from the previous file are never mixed into this one.
                 m_lstTweetData = New List(Of TweetData)
 
@@ -432,12 +432,12 @@ Public Class FrmTweetExtractor
 
             ' ファイル名をセット
             '[ファイル名]に最初から表示されるファイル名を指定
-            If lblselectedfile.Text = "" Then
+            If LblSelectedFile.Text = "" Then
                 sfd.FileName = ""
             Else
                 ' Suggests a name next to the source file, for example tweet.js becomes
                 ' tweet(2).js. The extension is kept even though the content is plain text.
-                sfd.FileName = Path.GetFileNameWithoutExtension(lblselectedfile.Text) & "(2)" & Path.GetExtension(lblselectedfile.Text)
+                sfd.FileName = Path.GetFileNameWithoutExtension(LblSelectedFile.Text) & "(2)" & Path.GetExtension(LblSelectedFile.Text)
             End If
 
             '[ファイルの種類]に表示される選択肢を指定する
@@ -447,10 +447,10 @@ Public Class FrmTweetExtractor
             sfd.FilterIndex = 1
 
             '[ファイル名]に表示される初期表示するフォルダを指定する
-            If lblselectedfile.Text = "" Then
+            If LblSelectedFile.Text = "" Then
                 sfd.InitialDirectory = "C:\"
             Else
-                sfd.InitialDirectory = Path.GetDirectoryName(lblselectedfile.Text)
+                sfd.InitialDirectory = Path.GetDirectoryName(LblSelectedFile.Text)
             End If
 
             'タイトルを設定する
