@@ -53,7 +53,7 @@ Public Class FrmTweetExtractor
             Dim FrecordNum As Integer
             Dim bolFlgInput As Boolean
             Dim bolFlgFull As Boolean
-            Dim bolFalg As Boolean
+            Dim bolFlgKogo As Boolean
             Dim strLoadData As String
             Dim strMessage As String
 
@@ -128,12 +128,12 @@ Public Class FrmTweetExtractor
                     '--カウントの初期化
                     CrecordNum = 0
                     ' bolFlgInput means the last counted line was created_at, and bolFlgFull means
-                    ' it was full_text. bolFalg stays True until two lines of the same kind appear
+                    ' it was full_text. bolFlgKogo stays True until two lines of the same kind appear
                     ' in a row.
                     FrecordNum = 0
                     bolFlgInput = False
                     bolFlgFull = False
-                    bolFalg = True
+                    bolFlgKogo = True
 
                     ' 最後まで繰り返し
                     strLoadData = sr.ReadLine()
@@ -163,9 +163,9 @@ Public Class FrmTweetExtractor
                                 ' カウントの整合性が取れていない場合
                                 If bolFlgFull = False Then
                                     ' A created_at line that does not follow a full_text line
-                                    ' breaks alternation. bolFalg never returns to True for this
+                                    ' breaks alternation. bolFlgKogo never returns to True for this
                                     ' file.
-                                    bolFalg = False
+                                    bolFlgKogo = False
                                 End If
 
                                 bolFlgInput = True
@@ -194,7 +194,7 @@ Public Class FrmTweetExtractor
                                 If bolFlgInput = False Then
                                     ' A full_text line that does not follow a created_at line
                                     ' breaks alternation.
-                                    bolFalg = False
+                                    bolFlgKogo = False
                                 End If
 
                                 bolFlgFull = True
@@ -229,7 +229,7 @@ Public Class FrmTweetExtractor
                     End If
 
                     '--交互判定のチェック
-                    If bolFalg = True Then
+                    If bolFlgKogo = True Then
 
                         LblKogoHantei.Text = "OK"
                         LblKogoHantei.ForeColor = Color.Blue
