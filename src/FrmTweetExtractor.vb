@@ -366,9 +366,9 @@ Public Class FrmTweetExtractor
                         If m_lstTweetData(k).DayNum > m_lstTweetData(k + 1).DayNum Then
 
                             ' 古くなる場合、入れ替え
-                            Dim tmp_lstTweetData As TweetData = m_lstTweetData(k)
+                            Dim tmp_TweetData As TweetData = m_lstTweetData(k)
                             m_lstTweetData(k) = m_lstTweetData(k + 1)
-                            m_lstTweetData(k + 1) = tmp_lstTweetData
+                            m_lstTweetData(k + 1) = tmp_TweetData
 
                         End If
 
@@ -378,9 +378,9 @@ Public Class FrmTweetExtractor
                         If m_lstTweetData(k).DayNum < m_lstTweetData(k + 1).DayNum Then
 
                             ' 新しくなる場合、入れ替え
-                            Dim tmp_lstTweetData As TweetData = m_lstTweetData(k)
+                            Dim tmp_TweetData As TweetData = m_lstTweetData(k)
                             m_lstTweetData(k) = m_lstTweetData(k + 1)
-                            m_lstTweetData(k + 1) = tmp_lstTweetData
+                            m_lstTweetData(k + 1) = tmp_TweetData
 
                         End If
 
@@ -468,15 +468,15 @@ Public Class FrmTweetExtractor
                 If f IsNot Nothing Then
 
                     '開いたファイルに書き込む
-                    Dim sr As New System.IO.StreamWriter(f, System.Text.Encoding.GetEncoding("UTF-8"))
+                    Dim sw As New System.IO.StreamWriter(f, System.Text.Encoding.GetEncoding("UTF-8"))
 
                     ''--------------------------------------------------
                     '' データ書き込み
                     ''--------------------------------------------------
-                    sr.Write(strOutput)
+                    sw.Write(strOutput)
                     ' Closing the writer flushes the buffered text into the stream before the
                     ' stream is closed.
-                    sr.Close()
+                    sw.Close()
 
                     ' 後始末
                     f.Close()
